@@ -12,12 +12,38 @@ Imports LMKernUseCase11
 
 Partial Public Class MessagePropertyClass
     Inherits ClassBasePropertiesObject
+	Private m_message As OBJMsg
+	Public Sub New(message As OBJMsg)
+		m_message = message
+	End Sub
+	Public Property Target As Integer
+		Get
+			Return m_message.m_Target
+		End Get
+		Set(value As Integer)
+			m_message.m_Target = value
+		End Set
+	End Property
+	Public Property AnimationType As Integer
+		Get
+			Return m_message.m_AnimationType
+		End Get
+		Set(value As Integer)
+			m_message.m_AnimationType = value
+		End Set
+	End Property
+	Public Property Speed As Integer
+	Public Overrides Function GetProperties(attributes() As Attribute) As PropertyDescriptorCollection
+		Return New PropertyDescriptorCollection((From pd As PropertyDescriptor In TypeDescriptor.GetProperties(Me, attributes, True) Select New ObjectPropertyDescriptor(pd, m_message)).ToArray())
+	End Function
 Public Class ObjectPropertyDescriptor
     Inherits GlobalizedPropertyDescriptor
+	Private m_object As CLMObject, m_kernel As Object, m_message As OBJMsg
 
 	Public Sub New(ByRef basePropertyDescriptor As PropertyDescriptor, ByVal _object As CLMObject)
 		MyBase.New(basePropertyDescriptor)
 		Me.m_object = _object
+		m_message = _object
         m_object.GetKernel(m_kernel)
     End Sub
 	
